@@ -88,4 +88,32 @@ Public Class StartTests
                         End Sub)
     End Sub
 
+    <Fact>
+    Public Sub WindowShowsItsFramesBehindTheControlsAlsoAfterClear()
+        FormSession.Run(Sub(session)
+                            Dim form As GARVEVEL_APP = session.Open()
+                            For Each rebuilt As Boolean In {False, True}
+                                If rebuilt Then
+                                    FormSession.Answer("OK")
+                                    form.Button_CLEAR.PerformClick()
+                                    Assert.True(FormSession.WaitFor(Function() form.Button_write.Enabled), "no reconnect")
+                                End If
+                                Assert.Equal(form.Controls.Count - 1, form.Controls.GetChildIndex(form.ShapeContainer1))
+                                Assert.Equal(SystemColors.ButtonFace.ToArgb(), ScreenColor(form, 50, 87))
+                                Assert.Equal(SystemColors.ButtonFace.ToArgb(), ScreenColor(form, 50, 199))
+                                Assert.Equal(Color.Navy.ToArgb(), ScreenColor(form, 50, 89))
+                            Next
+                        End Sub)
+    End Sub
+
+    Private Shared Function ScreenColor(form As Form, x As Integer, y As Integer) As Integer
+        form.Refresh()
+        Using pixel As New Bitmap(1, 1)
+            Using graphics As Graphics = Graphics.FromImage(pixel)
+                graphics.CopyFromScreen(form.PointToScreen(New Point(x, y)), Point.Empty, New Size(1, 1))
+            End Using
+            Return pixel.GetPixel(0, 0).ToArgb()
+        End Using
+    End Function
+
 End Class
