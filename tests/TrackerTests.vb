@@ -109,7 +109,7 @@ Public Class TrackerTests
                                 Assert.True(FormSession.WaitFor(Function() Directory.GetFiles(Path.Combine(session.Folder, "DOWNLOAD"), pattern).Length = 1), "no " & pattern)
                                 Dim txt As String = Directory.GetFiles(Path.Combine(session.Folder, "DOWNLOAD"), pattern)(0)
                                 Dim name As String = Path.GetFileNameWithoutExtension(txt)
-                                Assert.Equal({"11:30:00,45.81" & bank & "0000,15.9819000,120.50", "11:30:30,45.82" & bank & "0000,15.9825000,125.50"}, File.ReadAllLines(txt).Where(Function(line) line.Trim(ChrW(&HFEFF)) <> "").Select(Function(line) line.Trim(ChrW(&HFEFF))))
+                                Assert.Equal({"11:30:00,45.81" & bank & "0000,15.9819000,120.50", "11:30:30,45.82" & bank & "0000,15.9825000,125.50"}, File.ReadAllLines(txt).Where(Function(line) line <> ""))
                                 Assert.Contains("15.9825000,45.82" & bank & "0000,125.50", File.ReadAllText(Path.ChangeExtension(txt, "kml")))
                                 Using kmz As Package = Package.Open(Path.ChangeExtension(txt, "kmz"), FileMode.Open, FileAccess.Read)
                                     Assert.True(kmz.PartExists(New Uri("/point.png", UriKind.Relative)))
