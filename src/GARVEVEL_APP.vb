@@ -589,7 +589,8 @@ Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextB
 Try
      i=Int32.Parse(TextBox1.Text, NumberStyles.Any)
 Catch ex As Exception
-    Dim CreateToolTip As New ToolTip()
+    i = 0
+    Static CreateToolTip As New ToolTip()
         CreateToolTip.IsBalloon = True
         CreateToolTip.UseFading = True
         CreateToolTip.ToolTipIcon = ToolTipIcon.Error
@@ -1046,7 +1047,8 @@ Private Sub TextBox_period_TextChanged(sender As Object, e As EventArgs) Handles
 Try
      i=Int32.Parse(TextBox_period.Text, NumberStyles.Any)
 Catch ex As Exception
-    Dim CreateToolTip As New ToolTip()
+    i = 0
+    Static CreateToolTip As New ToolTip()
         CreateToolTip.IsBalloon = True
         CreateToolTip.UseFading = True
         CreateToolTip.ToolTipIcon = ToolTipIcon.Error
@@ -1296,7 +1298,7 @@ Public Sub receive_bootloader_init()
              
                     altitude = Double.Parse(CH_RAW(3), NumberStyles.Any)
                
-If latitude Or longitude <> 0.0 Then
+If latitude <> 0.0 Or longitude <> 0.0 Then
         ' KML coordinates are ordered longitude, latitude, altitude. The invariant culture keeps
         ' '.' as the separator.
         kml_string = kml_string & "          " & longitude.ToString("0.0000000", CultureInfo.InvariantCulture) & ","   
@@ -1321,7 +1323,7 @@ If latitude Or longitude <> 0.0 Then
                 kmz_string =  kmz_string  & "      <Placemark>" & vbCrLf &
 "           <name></name>" & vbCrLf &
 "           <TimeStamp>" & vbCrLf &
-"               <when>" & temp_date.ToString("HH:mm:ss.fff" ) & "Z</when>" & vbCrLf &
+"               <when>" & temp_date.ToString("yyyy-MM-dd'T'HH:mm:ss.fff", CultureInfo.InvariantCulture) & "Z</when>" & vbCrLf &
 "           </TimeStamp>" & vbCrLf &
 "           <styleUrl>#Balloon_Style</styleUrl>" & vbCrLf &
 "           <ExtendedData>" & vbCrLf &
@@ -1399,13 +1401,13 @@ Application.DoEvents()
  'Create Document as a ZIP
         Try  
             Dim myfileName As String = KMZFilePath
-            Dim myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+            Using myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
                ' Add Doc
             AddToArchive(myPackageXML, KMLFilePath)
             ' point.png must sit in the working directory. It is stored at the archive root, which
             ' is where the Balloon_Style icon href "point.png" looks for it.
             AddToArchive(myPackageXML, Directory.GetCurrentDirectory() & "\point.png")
-               myPackageXML.Close()
+               End Using
           
                
                
@@ -1457,11 +1459,11 @@ End Try
  'Create Document as a ZIP
         Try  
             Dim myfileName As String = KMZFilePath
-            Dim myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+            Using myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
                ' Add Doc
             AddToArchive(myPackageXML, KMLFilePath)
             AddToArchive(myPackageXML, Directory.GetCurrentDirectory() & "\point.png")
-               myPackageXML.Close()
+               End Using
                
                
         Catch ex As Exception
@@ -1505,11 +1507,11 @@ Application.DoEvents()
  'Create Document as a ZIP
         Try  
             Dim myfileName As String = KMZFilePath
-            Dim myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+            Using myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
                ' Add Doc
           AddToArchive(myPackageXML, KMLFilePath)
          AddToArchive(myPackageXML, Directory.GetCurrentDirectory() & "\point.png")
-               myPackageXML.Close()           
+               End Using           
                
         Catch ex As Exception
             MsgBox("MEM3.kmz CAN NOT BE CREATED" & vbCrLf & ex.Message,vbOKOnly,"MESSAGE")
@@ -1552,11 +1554,11 @@ End Try
             
 Try 
             Dim myfileName As String = KMZFilePath
-            Dim myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+            Using myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
                ' Add Doc
           AddToArchive(myPackageXML, KMLFilePath)
            AddToArchive(myPackageXML, Directory.GetCurrentDirectory() & "\point.png")
-            myPackageXML.Close()
+            End Using
                
                
         Catch ex As Exception
