@@ -100,7 +100,7 @@ Dim startpoint As Integer
 Dim initial_click As Byte
  Public thread_wait_for_data As System.Threading.Thread
     Public thread_sleep As System.Threading.Thread
-Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+Private Sub GARVEVEL_APP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
     Application.EnableVisualStyles()
@@ -154,7 +154,7 @@ End Try
        
 End Sub
 
-Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+Private Sub GARVEVEL_APP_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     DisconnectFromHID()
     objMutex.Close()
     objMutex = Nothing
@@ -611,7 +611,7 @@ End Try
         
 End Sub
 
-Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button_read.Click
+Private Sub Button_read_Click(sender As Object, e As EventArgs) Handles Button_read.Click
     
   
 Button_rssi.Enabled = False
@@ -777,7 +777,7 @@ initial_click = 0
     End If
 
 End Sub
-Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button_write.Click
+Private Sub Button_write_Click(sender As Object, e As EventArgs) Handles Button_write.Click
 
 If TextBox1.Text = "" Then
     Dim CreateToolTip As New ToolTip()
@@ -1005,7 +1005,7 @@ Button_track.Enabled = False
         
 End Sub
    
-Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button_rssi.Click
+Private Sub Button_rssi_Click(sender As Object, e As EventArgs) Handles Button_rssi.Click
     ' The caption doubles as the state flag, so changing the texts "RSSI" and "RSSI STOP" changes
     ' behaviour. &HA is also one of the Read requests.
     If Button_rssi.Text = "RSSI"  then
