@@ -1312,10 +1312,9 @@ If latitude <> 0.0 Or longitude <> 0.0 Then
         SaveString1 = SaveString1 & longitude.ToString("0.0000000", CultureInfo.InvariantCulture) & ","  
         SaveString1 = SaveString1 & altitude.ToString("0.00", CultureInfo.InvariantCulture) & vbCrLf          
          
-         Dim format As String() = New String() {"HH:mm:ss"}  
         ' A field 11 that is not in HH:mm:ss form throws here. Nothing in this method catches it,
         ' so no file gets written.
-        temp_date = Date.ParseExact( CH_RAW(11), format , DateTimeFormatInfo.InvariantInfo , DateTimeStyles.None)   
+        temp_date = Date.ParseExact( CH_RAW(11), "HH:mm:ss" , DateTimeFormatInfo.InvariantInfo , DateTimeStyles.None)   
 
      
         
@@ -1400,8 +1399,7 @@ Application.DoEvents()
 'CREATE KMZ - MAKE ZIP ARCHIVE
  'Create Document as a ZIP
         Try  
-            Dim myfileName As String = KMZFilePath
-            Using myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+            Using myPackageXML As Package = ZipPackage.Open(KMZFilePath, FileMode.OpenOrCreate, FileAccess.ReadWrite)
                ' Add Doc
             AddToArchive(myPackageXML, KMLFilePath)
             ' point.png must sit in the working directory. It is stored at the archive root, which
@@ -1458,8 +1456,7 @@ End Try
 
  'Create Document as a ZIP
         Try  
-            Dim myfileName As String = KMZFilePath
-            Using myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+            Using myPackageXML As Package = ZipPackage.Open(KMZFilePath, FileMode.OpenOrCreate, FileAccess.ReadWrite)
                ' Add Doc
             AddToArchive(myPackageXML, KMLFilePath)
             AddToArchive(myPackageXML, Directory.GetCurrentDirectory() & "\point.png")
@@ -1506,8 +1503,7 @@ End Try
 Application.DoEvents() 
  'Create Document as a ZIP
         Try  
-            Dim myfileName As String = KMZFilePath
-            Using myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+            Using myPackageXML As Package = ZipPackage.Open(KMZFilePath, FileMode.OpenOrCreate, FileAccess.ReadWrite)
                ' Add Doc
           AddToArchive(myPackageXML, KMLFilePath)
          AddToArchive(myPackageXML, Directory.GetCurrentDirectory() & "\point.png")
@@ -1553,8 +1549,7 @@ End Try
 
             
 Try 
-            Dim myfileName As String = KMZFilePath
-            Using myPackageXML As Package = ZipPackage.Open(myfileName, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+            Using myPackageXML As Package = ZipPackage.Open(KMZFilePath, FileMode.OpenOrCreate, FileAccess.ReadWrite)
                ' Add Doc
           AddToArchive(myPackageXML, KMLFilePath)
            AddToArchive(myPackageXML, Directory.GetCurrentDirectory() & "\point.png")
